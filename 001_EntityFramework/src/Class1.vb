@@ -1,0 +1,6 @@
+''' <summary>
+''' Declares no members, so instances carry no data or behaviour.
+''' </summary>
+Public Class Class1
+
+End Class

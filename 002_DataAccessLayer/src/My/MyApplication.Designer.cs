@@ -1,0 +1,15 @@
+namespace DataAccessLayer.My {
+    
+    
+    /// <summary>
+    /// My application
+    /// </summary>
+    [global::System.CodeDom.Compiler.GeneratedCodeAttribute("MyTemplate", "10.0.0.0")]
+    [global::System.ComponentModel.EditorBrowsableAttribute(global::System.ComponentModel.EditorBrowsableState.Never)]
+    internal class MyApplication : global::Microsoft.VisualBasic.ApplicationServices.ApplicationBase {
+        
+        [global::System.Diagnostics.DebuggerNonUserCode()]
+        public MyApplication() {
+        }
+    }
+}
