@@ -34,7 +34,7 @@ namespace DataAccessLayer.Tests
 
 		private static void SubscribeMenus(string strKey)
 		{
-			Execute("DELETE FROM dordezo.MenuSubscription WHERE LicenseKey = @p0", strKey);
+			Execute("DELETE FROM dordezo.MenuSubscription WHERE LicenseKey IN (@p0, 'KEY-OTHER')", strKey);
 			Execute("INSERT INTO dordezo.MenuSubscription VALUES (@p0, 5, 1, 101, 'Stores'), (@p0, 5, 2, 102, 'GRN'), (@p0, 6, 1, 103, 'Labour'), ('KEY-OTHER', 5, 1, 104, 'Tender')", strKey);
 		}
 
