@@ -1,6 +1,5 @@
 using System.Collections.Generic;
 using System.Data;
-using Microsoft.VisualBasic;
 using Microsoft.VisualBasic.CompilerServices;
 
 namespace DataAccessLayer
@@ -55,7 +54,7 @@ namespace DataAccessLayer
 
 		public DataTable CheckUserRight(int intRightID, string strPCUserId, int intRightType, int intRight)
 		{
-			DataSet objDataSet = new DataSet();
+			DataSet objDataSet;
 			Dictionary<string, object> objSqlParameters;
 			string strQuery = "Sp_CheckUserRights";
 			objSqlParameters = new Dictionary<string, object>();
@@ -85,7 +84,7 @@ namespace DataAccessLayer
 		}
 		public DataTable GetMenuList(int intParentId)
 		{
-		    Dictionary<string, object> objSqlParameters = new Dictionary<string, object>();
+			Dictionary<string, object> objSqlParameters = new Dictionary<string, object>();
 			objSqlParameters.Add("@parentMenuId", intParentId);
 			// Indexing Tables[0] throws if the helper returns null or a set with no tables.
 			return objSqlHelper.GetMultipleResultSets("SP_Web_GetMenuDetails", ref objSqlParameters, null).Tables[0];
@@ -93,15 +92,15 @@ namespace DataAccessLayer
 		}
 		public int GetUserCategory(int intUserId)
 		{
-			DataSet objDataSet = new DataSet();
-			DataTable dt = new DataTable();
+			DataSet objDataSet;
+			DataTable dt;
 			Dictionary<string, object> objSqlParameters = new Dictionary<string, object>();
 			objSqlParameters.Add("@LoginID", intUserId);
 
 			objDataSet = objSqlHelper.GetMultipleResultSets("Sp_Web_GetUserCategory", ref objSqlParameters, null);
 			// When the first result table has no rows, the code falls through to the final return,
 			// so both "no data" and "no row" give 0.
-			if (!Information.IsNothing(objDataSet))
+			if (objDataSet is not null)
 			{
 				dt = objDataSet.Tables[0];
 				// Only the first column of the first row is read, and it must convert to an
@@ -124,13 +123,9 @@ namespace DataAccessLayer
 		}
 		public DataTable GetConfigDates()
 		{
-			SQLHelper objSqlHelper = new SQLHelper();
-			Dictionary<string, object> objSqlParameters;
 			string strSelectSQL = "Sp_web_GetconfigDates";
-			objSqlParameters = new Dictionary<string, object>();
 			Dictionary<string, object> noParameters = null;
-			// An empty parameter dictionary is built but never used; null is passed so the
-			// procedure runs with no parameters.
+			// null is passed so the procedure runs with no parameters.
 			return objSqlHelper.GetSingleTableResultSet(strSelectSQL, ref noParameters, null);
 		}
 		public DataTable CheckPullMenuStatus(string LicenseKey)
