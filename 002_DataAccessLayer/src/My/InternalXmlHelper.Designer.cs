@@ -122,7 +122,7 @@ namespace DataAccessLayer.My
                             // Remove duplicate declarations of Namespaces that are in-scope
                             if (inScopePrefixes != null && inScopeNs != null)
                             {
-                                for (int i = 0, loopTo = checked(inScopePrefixes.Length - 1); i <= loopTo; i++)
+                                for (int i = 0; i < inScopePrefixes.Length; i++)
                                 {
                                     // Match prefix
                                     string prefix = inScopePrefixes[i];
@@ -139,10 +139,10 @@ namespace DataAccessLayer.My
                                 }
                             }
 
-                            if (attribute is not null & attributes is not null)
+                            if (attribute is not null && attributes is not null)
                             {
                                 // Remove duplicate Namespace Declarations that are already added for ancestors
-                                for (int i = 0, loopTo1 = checked(attributes.Count - 1); i <= loopTo1; i++)
+                                for (int i = 0; i < attributes.Count; i++)
                                 {
                                     // Match prefix
                                     var nsDecl = attributes[i];
